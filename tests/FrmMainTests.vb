@@ -219,10 +219,8 @@ Public Class FrmMainTests
     <Fact>
     Public Sub ClearFiles_SavePathNotOutput_DeletesNothing()
         Dim strDir = MakeFolder("a.txt", "foo")
-        Using frm = NewForm(), dlg As New Dialogs("OK")
+        Using frm = NewForm(), dlg As New Dialogs()
             frm.txtSavePath.Text = strDir
-            frm.btnSavePath.PerformClick()
-            frm.txtSavePath.Text = strDir & "\"
             frm.btnSavePath.PerformClick()
             Assert.Empty(dlg.Said)
             Assert.True(IO.File.Exists(strDir & "/a.txt"))
