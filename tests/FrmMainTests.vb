@@ -1,5 +1,3 @@
-Imports ExcelRead
-
 Public Class FrmMainTests
     ''' <summary>A new folder holding the files given as name, content pairs; "/" in a content starts a new line.</summary>
     Private Shared Function MakeFolder(ParamArray strFiles() As String) As String
