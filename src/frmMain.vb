@@ -107,70 +107,80 @@ Public Class frmMain
         Dim objReader As System.IO.StreamReader
         Dim objWriter As System.IO.StreamWriter
         Me.bolSearched = False
-        ' Disabling the button blocks a second search from starting while DoEvents below processes
-        ' clicks.
+        ' Disabling the button and the two groups above blocks a second search, a new read path and
+        ' changes to the file list from starting while DoEvents below processes clicks.
         btnStartSearch.Enabled = False
+        GroupBox1.Enabled = False
+        GroupBox2.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        If txtReadInPath.Text <> "" And lstFilesToSearch.Items.Count <> 0 And lstForSearch.Items.Count <> 0 Then
-            CurrentDB = txtReadInPath.Text
-            strSaver = txtSavePath.Text
-            Call bolMadeDir(txtSavePath.Text)
-            CurrentDB = ValidateDir(CurrentDB)
-            strSaver = ValidateDir(strSaver)
-            For i = 1 To lstFilesToSearch.Items.Count
-                strReaded = CurrentDB & lstFilesToSearch.Items(i - 1)
-                ' Each result file is named "output" plus the source file name and sits in the
-                ' save folder. The writer opens in append mode, so searching again adds lines to
-                ' the results already there.
-                strTemp = strSaver & "output" & lstFilesToSearch.Items(i - 1)
-                objReader = New System.IO.StreamReader(strReaded, System.Text.Encoding.Default)
-                objWriter = New System.IO.StreamWriter(strTemp, True, System.Text.Encoding.Default)
-                bolIsFirst = False
-                Do
-                    ' DoEvents lets the form repaint and respond during long files.
-                    Application.DoEvents()
-                    strTemp = objReader.ReadLine
-                    ' Reading stops at the first empty line as well as at end of file. At end of
-                    ' file ReadLine returns Nothing, which VB compares equal to "". Lines after a
-                    ' blank line are never searched.
-                    If strTemp = "" Then
-                        Exit Do
-                    End If
-                    ' With the box checked, the first line read is copied once, whether or not it
-                    ' matches.
-                    If bolIsFirst = False And chkSaveFirstLine.Checked = True Then
-                        objWriter.WriteLine(strTemp)
-                        bolIsFirst = True
-                    End If
-                    For j = 1 To lstForSearch.Items.Count
-                        strReaded = lstForSearch.Items(j - 1)
-                        ' Contains is an ordinal, case-sensitive substring test. Exit For makes a
-                        ' line that matches several terms get written only once.
-                        If strTemp.Contains(strReaded) Then
-                            Application.DoEvents()
-                            objWriter.WriteLine(strTemp)
-                            Exit For
+        Try
+            If txtReadInPath.Text <> "" And lstFilesToSearch.Items.Count <> 0 And lstForSearch.Items.Count <> 0 Then
+                CurrentDB = txtReadInPath.Text
+                strSaver = txtSavePath.Text
+                Call bolMadeDir(txtSavePath.Text)
+                CurrentDB = ValidateDir(CurrentDB)
+                strSaver = ValidateDir(strSaver)
+                For i = 1 To lstFilesToSearch.Items.Count
+                    strReaded = CurrentDB & lstFilesToSearch.Items(i - 1)
+                    ' Each result file is named "output" plus the source file name and sits in the
+                    ' save folder. The writer opens in append mode, so searching again adds lines to
+                    ' the results already there.
+                    strTemp = strSaver & "output" & lstFilesToSearch.Items(i - 1)
+                    objReader = New System.IO.StreamReader(strReaded, System.Text.Encoding.Default)
+                    objWriter = New System.IO.StreamWriter(strTemp, True, System.Text.Encoding.Default)
+                    bolIsFirst = False
+                    Do
+                        ' DoEvents lets the form repaint and respond during long files.
+                        Application.DoEvents()
+                        strTemp = objReader.ReadLine
+                        ' Reading stops at end of file, where ReadLine returns Nothing. A blank line
+                        ' matches no term and reading goes on after it.
+                        If strTemp Is Nothing Then
+                            Exit Do
                         End If
-                    Next j
-                Loop Until strTemp = ""
-                objReader.Close()
-                objReader = Nothing
-                objWriter.Close()
-                objWriter = Nothing
-            Next i
+                        ' With the box checked, the first line read is copied once, whether or not it
+                        ' matches.
+                        If bolIsFirst = False And chkSaveFirstLine.Checked = True Then
+                            objWriter.WriteLine(strTemp)
+                            bolIsFirst = True
+                            Continue Do
+                        End If
+                        For j = 1 To lstForSearch.Items.Count
+                            strReaded = lstForSearch.Items(j - 1)
+                            ' Contains is an ordinal, case-sensitive substring test. Exit For makes a
+                            ' line that matches several terms get written only once.
+                            If strTemp.Contains(strReaded) Then
+                                Application.DoEvents()
+                                objWriter.WriteLine(strTemp)
+                                Exit For
+                            End If
+                        Next j
+                    Loop Until strTemp Is Nothing
+                    objReader.Close()
+                    objReader = Nothing
+                    objWriter.Close()
+                    objWriter = Nothing
+                Next i
 
-            If MsgBox("查找完毕，请到:" & txtSavePath.Text & "查看！" & vbNewLine & _
-                      "是否打开目录查看结果？", MsgBoxStyle.OkCancel, "查询并输出完毕") = MsgBoxResult.Ok Then
-                ' The path is quoted so folders with spaces open correctly.
-                Shell("explorer.exe """ & txtSavePath.Text & """", AppWinStyle.NormalFocus)
+                If MsgBox("查找完毕，请到:" & txtSavePath.Text & "查看！" & vbNewLine & _
+                          "是否打开目录查看结果？", MsgBoxStyle.OkCancel, "查询并输出完毕") = MsgBoxResult.Ok Then
+                    ' The path is quoted so folders with spaces open correctly.
+                    Shell("explorer.exe """ & txtSavePath.Text & """", AppWinStyle.NormalFocus)
+                End If
+                Me.bolSearched = True
+            Else
+                MsgBox("请指定读入位置并选择查询文件，且查询项目不能为空！", MsgBoxStyle.OkOnly, "提醒")
+                Me.bolSearched = False
             End If
-            Me.bolSearched = True
-        Else
-            MsgBox("请指定读入位置并选择查询文件，且查询项目不能为空！", MsgBoxStyle.OkOnly, "提醒")
-            Me.bolSearched = False
-        End If
-        Me.Cursor = Cursors.Default
-        btnStartSearch.Enabled = True
+        Finally
+            ' A failed read or write leaves its files closed and the form usable again.
+            If objReader IsNot Nothing Then objReader.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
+            Me.Cursor = Cursors.Default
+            btnStartSearch.Enabled = True
+            GroupBox1.Enabled = True
+            GroupBox2.Enabled = True
+        End Try
     End Sub
 
     Private Sub btnReadInExcel_Click(sender As Object, e As EventArgs) Handles btnReadInExcel.Click
@@ -291,6 +301,7 @@ Public Class frmMain
 ' Reached both after success and through Resume L0 from the handler.
 L0:
         Me.Cursor = Cursors.Default
+        If objReader IsNot Nothing Then objReader.Close()
         objRange = Nothing
         objSheet = Nothing
         objBook = Nothing
@@ -371,6 +382,7 @@ L1:
         boolReadToExcel2 = True
 L0:
         Me.Cursor = Cursors.Default
+        If objReader IsNot Nothing Then objReader.Close()
         objRange = Nothing
         objSheet = Nothing
         objBook = Nothing
@@ -396,19 +408,22 @@ L1:
         intColCnt = 0
         intRowCnt = 0
         objReader = New System.IO.StreamReader(strFilesPath, System.Text.Encoding.Default)
-        Do Until objReader.EndOfStream = True
-            strReaded = objReader.ReadLine
-            If strReaded = "" Then
-            Else
-                strTemp = Split(strReaded, strSplit)
-                If strTemp.Count > intColCnt Then
-                    intColCnt = strTemp.Count
+        Try
+            Do Until objReader.EndOfStream = True
+                strReaded = objReader.ReadLine
+                If strReaded = "" Then
+                Else
+                    strTemp = Split(strReaded, strSplit)
+                    If strTemp.Count > intColCnt Then
+                        intColCnt = strTemp.Count
+                    End If
                 End If
-            End If
-            intRowCnt = intRowCnt + 1
-            Application.DoEvents()
-        Loop
-        objReader.Close()
+                intRowCnt = intRowCnt + 1
+                Application.DoEvents()
+            Loop
+        Finally
+            objReader.Close()
+        End Try
         objReader = Nothing
     End Sub
 

@@ -121,19 +121,24 @@ Public Class FrmMainTests
             frm.btnStartSearch.PerformClick()
             Assert.Equal({"x foo", "y foo"}, IO.File.ReadAllLines(strDir & "/output/outputa.txt"))
             Assert.Contains("查找完毕", dlg.Said(1))
+            IO.File.Delete(strDir & "/output/outputa.txt")
+            IO.Directory.CreateDirectory(strDir & "/output/outputa.txt")
+            Assert.Throws(Of UnauthorizedAccessException)(Sub() frm.btnStartSearch.PerformClick())
+            Assert.True(frm.btnStartSearch.Enabled)
+            Assert.Equal(Cursors.Default, frm.Cursor)
         End Using
     End Sub
 
     <Fact>
-    Public Sub Search_FirstLineOnceMatchOnceStopAtBlankAndAppend()
+    Public Sub Search_FirstLineOnceMatchOnceReadPastBlankAndAppend()
         Dim strDir = MakeFolder("a.txt", "head/foo bar/no//bar after blank")
         Using frm = NewForm(), dlg As New Dialogs("OK", "Cancel", "Cancel")
             ReadIn(frm, strDir, "foo", "bar")
             frm.chkSaveFirstLine.Checked = True
             frm.btnStartSearch.PerformClick()
-            Assert.Equal({"head", "foo bar"}, IO.File.ReadAllLines(strDir & "/output/outputa.txt"))
+            Assert.Equal({"head", "foo bar", "bar after blank"}, IO.File.ReadAllLines(strDir & "/output/outputa.txt"))
             frm.btnStartSearch.PerformClick()
-            Assert.Equal({"head", "foo bar", "head", "foo bar"}, IO.File.ReadAllLines(strDir & "/output/outputa.txt"))
+            Assert.Equal({"head", "foo bar", "bar after blank", "head", "foo bar", "bar after blank"}, IO.File.ReadAllLines(strDir & "/output/outputa.txt"))
         End Using
     End Sub
 
