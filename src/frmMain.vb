@@ -102,7 +102,7 @@ Public Class frmMain
     End Sub
 
     Private Sub btnStartSearch_Click(sender As Object, e As EventArgs) Handles btnStartSearch.Click
-        Dim i As Long, j As Long, strTemp As String, strSaver As String, strReaded As String, CurrentDB As String
+        Dim i As Long, j As Long, strTemp As String, strSaver As String, strReaded As String, strReadPath As String
         Dim bolIsFirst As Boolean
         Dim objReader As System.IO.StreamReader
         Dim objWriter As System.IO.StreamWriter
@@ -115,13 +115,13 @@ Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
         Try
             If txtReadInPath.Text <> "" And lstFilesToSearch.Items.Count <> 0 And lstForSearch.Items.Count <> 0 Then
-                CurrentDB = txtReadInPath.Text
+                strReadPath = txtReadInPath.Text
                 strSaver = txtSavePath.Text
                 Call bolMadeDir(txtSavePath.Text)
-                CurrentDB = ValidateDir(CurrentDB)
+                strReadPath = ValidateDir(strReadPath)
                 strSaver = ValidateDir(strSaver)
                 For i = 1 To lstFilesToSearch.Items.Count
-                    strReaded = CurrentDB & lstFilesToSearch.Items(i - 1)
+                    strReaded = strReadPath & lstFilesToSearch.Items(i - 1)
                     ' Each result file is named "output" plus the source file name and sits in the
                     ' save folder. The writer opens in append mode, so searching again adds lines to
                     ' the results already there.
