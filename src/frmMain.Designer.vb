@@ -27,7 +27,7 @@ Partial Class frmMain
         Me.lstForSearch = New System.Windows.Forms.ListBox()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.btnSavePath = New System.Windows.Forms.Button()
+        Me.btnDeleteSavePath = New System.Windows.Forms.Button()
         Me.txtSavePath = New System.Windows.Forms.TextBox()
         Me.btnReadInPath = New System.Windows.Forms.Button()
         Me.txtReadInPath = New System.Windows.Forms.TextBox()
@@ -76,7 +76,7 @@ Partial Class frmMain
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.btnSavePath)
+        Me.GroupBox1.Controls.Add(Me.btnDeleteSavePath)
         Me.GroupBox1.Controls.Add(Me.txtSavePath)
         Me.GroupBox1.Controls.Add(Me.btnReadInPath)
         Me.GroupBox1.Controls.Add(Me.txtReadInPath)
@@ -89,15 +89,15 @@ Partial Class frmMain
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "请设置文件位置"
         '
-        'btnSavePath
+        'btnDeleteSavePath
         '
-        Me.btnSavePath.Location = New System.Drawing.Point(584, 52)
-        Me.btnSavePath.Margin = New System.Windows.Forms.Padding(2)
-        Me.btnSavePath.Name = "btnSavePath"
-        Me.btnSavePath.Size = New System.Drawing.Size(94, 20)
-        Me.btnSavePath.TabIndex = 11
-        Me.btnSavePath.Text = "清除文件"
-        Me.btnSavePath.UseVisualStyleBackColor = True
+        Me.btnDeleteSavePath.Location = New System.Drawing.Point(584, 52)
+        Me.btnDeleteSavePath.Margin = New System.Windows.Forms.Padding(2)
+        Me.btnDeleteSavePath.Name = "btnDeleteSavePath"
+        Me.btnDeleteSavePath.Size = New System.Drawing.Size(94, 20)
+        Me.btnDeleteSavePath.TabIndex = 11
+        Me.btnDeleteSavePath.Text = "清除文件"
+        Me.btnDeleteSavePath.UseVisualStyleBackColor = True
         '
         'txtSavePath
         '
@@ -416,7 +416,7 @@ Partial Class frmMain
     Friend WithEvents lstForSearch As System.Windows.Forms.ListBox
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents btnSavePath As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteSavePath As System.Windows.Forms.Button
     Friend WithEvents txtSavePath As System.Windows.Forms.TextBox
     Friend WithEvents btnReadInPath As System.Windows.Forms.Button
     Friend WithEvents txtReadInPath As System.Windows.Forms.TextBox

@@ -20,8 +20,8 @@ Public Class frmMain
         txtReadInPath.Text = FolderBrowserDialog1.SelectedPath
         Dim objFso As Object, objTempFolders As Object, objFiles
         If Trim(txtReadInPath.Text) <> "" Then
-            ' The output folder name must stay "output", the name btnSavePath_Click checks before
-            ' deleting.
+            ' The output folder name must stay "output", the name btnDeleteSavePath_Click checks
+            ' before deleting.
             txtSavePath.Text = ValidateDir(txtReadInPath.Text) & "output"
             objFso = CreateObject("scripting.filesystemobject")
             objTempFolders = objFso.getfolder(ValidateDir(txtReadInPath.Text))
@@ -458,7 +458,7 @@ L1:
         objExcel = Nothing
     End Sub
 
-    Private Sub btnSavePath_Click(sender As Object, e As EventArgs) Handles btnSavePath.Click
+    Private Sub btnDeleteSavePath_Click(sender As Object, e As EventArgs) Handles btnDeleteSavePath.Click
         On Error Resume Next
         Dim strTwo() As String, lngTemp As Integer
         If txtSavePath.Text <> "" Then

@@ -211,9 +211,9 @@ Public Class FrmMainTests
         Using frm = NewForm(), dlg As New Dialogs("OK", "OK", "Cancel", "OK", "OK")
             ReadIn(frm, strDir, "foo")
             frm.btnStartSearch.PerformClick()
-            frm.btnSavePath.PerformClick()
+            frm.btnDeleteSavePath.PerformClick()
             Assert.True(IO.Directory.Exists(strDir & "/output"))
-            frm.btnSavePath.PerformClick()
+            frm.btnDeleteSavePath.PerformClick()
             Assert.False(IO.Directory.Exists(strDir & "/output"))
             Assert.Contains("删除成功！", dlg.Said(4))
         End Using
@@ -224,7 +224,7 @@ Public Class FrmMainTests
         Dim strDir = MakeFolder("a.txt", "foo")
         Using frm = NewForm(), dlg As New Dialogs()
             frm.txtSavePath.Text = strDir
-            frm.btnSavePath.PerformClick()
+            frm.btnDeleteSavePath.PerformClick()
             Assert.Empty(dlg.Said)
             Assert.True(IO.File.Exists(strDir & "/a.txt"))
         End Using
