@@ -460,14 +460,13 @@ L1:
 
     Private Sub btnDeleteSavePath_Click(sender As Object, e As EventArgs) Handles btnDeleteSavePath.Click
         On Error Resume Next
-        Dim strTwo() As String, lngTemp As Integer
+        Dim strPathParts() As String
         If txtSavePath.Text <> "" Then
-            strTwo = Split(txtSavePath.Text, "\")
-            lngTemp = strTwo.Length
+            strPathParts = Split(txtSavePath.Text, "\")
             ' Deletion is only offered when the last path segment is exactly "output",
             ' case-sensitive. A trailing backslash leaves an empty last segment and nothing
             ' happens.
-            If strTwo(lngTemp - 1) = "output" Then
+            If strPathParts(strPathParts.Length - 1) = "output" Then
                 If MsgBox("此操作将会永久删除:" & txtSavePath.Text & "文件夹！！" & vbNewLine & _
                           "删除后将无法恢复，确定要这么做吗？", MsgBoxStyle.OkCancel, "删除文件夹（为防止误删除，本操作只删除OUTPUT文件夹）") = MsgBoxResult.Ok Then
                     If isDirExist(txtSavePath.Text) Then
