@@ -18,18 +18,18 @@ Public Class frmMain
         lstFilesToSearch.Items.Clear()
         Me.FolderBrowserDialog1.ShowDialog()
         txtReadInPath.Text = FolderBrowserDialog1.SelectedPath
-        Dim objFso As Object, objTempFolders As Object, objFiles
+        Dim objFso As Object, objFolder As Object, objFile
         If Trim(txtReadInPath.Text) <> "" Then
             ' The output folder name must stay "output", the name btnDeleteSavePath_Click checks
             ' before deleting.
             txtSavePath.Text = ValidateDir(txtReadInPath.Text) & "output"
             objFso = CreateObject("scripting.filesystemobject")
-            objTempFolders = objFso.getfolder(ValidateDir(txtReadInPath.Text))
-            For Each objFiles In objTempFolders.Files
-                lstReadinFiles.Items.Add(objFiles.name)
+            objFolder = objFso.getfolder(ValidateDir(txtReadInPath.Text))
+            For Each objFile In objFolder.Files
+                lstReadinFiles.Items.Add(objFile.name)
             Next
             objFso = Nothing
-            objTempFolders = Nothing
+            objFolder = Nothing
         Else
             txtSavePath.Text = ""
         End If
@@ -227,7 +227,7 @@ Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
         Dim objExcel As Microsoft.Office.Interop.Excel.Application, objRange As Microsoft.Office.Interop.Excel.Range, _
             objBook As Microsoft.Office.Interop.Excel.Workbook, objSheet As Microsoft.Office.Interop.Excel.Worksheet, _
-            objFso As Object, objTempFolders As Object, objFiles As Object, strValue() As String, strFilePath As String, _
+            objFso As Object, objFolder As Object, objFile As Object, strValue() As String, strFilePath As String, _
             j As Long, strValue2(,) As String, strLine As String, objReader As System.IO.StreamReader
         objExcel = New Microsoft.Office.Interop.Excel.Application
         If objExcel.Visible = True Then
@@ -237,16 +237,16 @@ Public Class frmMain
         objBook = objExcel.Workbooks.Add()
 
         objFso = CreateObject("scripting.filesystemobject")
-        objTempFolders = objFso.getfolder(ValidateDir(strReadPath))
-        For Each objFiles In objTempFolders.Files
-            strFilePath = ValidateDir(strReadPath) & objFiles.name
+        objFolder = objFso.getfolder(ValidateDir(strReadPath))
+        For Each objFile In objFolder.Files
+            strFilePath = ValidateDir(strReadPath) & objFile.name
             objReader = New System.IO.StreamReader(strFilePath, System.Text.Encoding.Default)
             Call InGetTxtRowAndColCount(strFilePath, strSplit)
 
             ' Maximum equals the line count, blank lines included, so one step per line read fills
             ' the bar.
             ProgressBar1.Maximum = CInt(intRowCnt)
-            Me.Text = "通用文件筛选器(正在读取" & objFiles.name & "中的数据..."
+            Me.Text = "通用文件筛选器(正在读取" & objFile.name & "中的数据..."
             ProgressBar1.Value = 0
 
             ' Sheets.Add with no position inserts before the active sheet, and the new sheet
@@ -254,7 +254,7 @@ Public Class frmMain
             objSheet = CType(objBook.Sheets.Add(Missing.Value, Missing.Value, Missing.Value, Missing.Value), Microsoft.Office.Interop.Excel.Worksheet)
             ' Sheet names must be unique within the workbook. Two files giving the same name raise
             ' an error here and go to L1.
-            objSheet.Name = ConvertToExcelSheetName(objFiles.name)
+            objSheet.Name = ConvertToExcelSheetName(objFile.name)
             If intRowCnt > 0 Then
                 objRange = objSheet.Range(objSheet.Cells(1, 1), objSheet.Cells(intRowCnt, intColCnt))
             Else
@@ -293,7 +293,7 @@ Public Class frmMain
             objReader = Nothing
         Next
         objFso = Nothing
-        objTempFolders = Nothing
+        objFolder = Nothing
         ' Excel is only made visible and interactive after every file is loaded.
         objExcel.Interactive = True
         objExcel.Visible = True
@@ -481,18 +481,18 @@ L1:
 
     Private Function FsoKillPath(strPath As String) As Boolean
         On Error GoTo L0
-        Dim objFso As Object, objTempFolders As Object
+        Dim objFso As Object, objFolder As Object
         objFso = CreateObject("scripting.filesystemobject")
-        objTempFolders = objFso.getfolder(ValidateDir(strPath))
-        objTempFolders.Delete()
+        objFolder = objFso.getfolder(ValidateDir(strPath))
+        objFolder.Delete()
         objFso = Nothing
-        objTempFolders = Nothing
+        objFolder = Nothing
         ' Returning here keeps the normal path from running into the error handler below.
         Return True
 L0:
         MsgBox("删除失败，原因如下：" & vbNewLine & Err.Number & ":" & Err.Description, MsgBoxStyle.Critical, "删除文件夹失败")
         objFso = Nothing
-        objTempFolders = Nothing
+        objFolder = Nothing
         Return False
     End Function
 
